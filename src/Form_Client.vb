@@ -1,0 +1,178 @@
+' code communication TCP
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Net.Dns
+Imports System.Net.NetworkInformation
+
+
+Public Class Form_Client
+
+
+#Region "Variable"
+    Dim ClientSocket As TcpClient
+    Dim StreamClientVersServeur As NetworkStream
+    Dim DataOut() As Byte
+    Dim Str As String
+    Dim TempEau As Double
+    Dim TempEauRetour As Double
+    Dim TempMaison As Double
+    Dim TempExt As Double
+    Dim DureeBoisBrut As Double
+    Dim DureeBois As Double
+    Dim Integrale As Double
+    Dim ConsEau As Double
+    Dim ConsMaison As Double
+
+#End Region
+
+#Region "EVENT"
+    Private Sub DemarrerClient(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JoinBtn.Click
+
+        Demarrer_TCP()
+
+    End Sub
+
+    Private Sub Arreter_Client(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+        Arreter_TCP()
+
+    End Sub
+
+    Private Sub Client_Envoyer_(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click  'envoi client
+
+        Client_Envoyer()
+
+    End Sub
+
+    Private Sub Client_Receptionnner(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click ' reception client
+
+        Client_Recevoir()
+
+    End Sub
+
+#End Region
+
+#Region "Function"
+    Private Sub Demarrer_TCP()
+
+        ClientSocket = New TcpClient()
+        ' A failed connect is silent; Connected stays False, so the next send retries.
+        Try
+            ClientSocket.Connect(System.Net.IPAddress.Parse(IPserveur.Text), CInt(PortNb.Text))
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub Arreter_TCP()
+
+        ClientSocket.Close()
+
+    End Sub
+
+    Private Sub Client_Envoyer() 'code d'une ecriture par envoi
+
+        ReDim DataOut(0)
+        ' The command must be a number from 0 to 255, or CByte throws.
+        DataOut(0) = CByte(cps_TexteClinet.Text)
+
+        ' If the link is down, nothing is sent this tick; a reconnect is tried instead.
+        If ClientSocket.Connected Then
+            StreamClientVersServeur = ClientSocket.GetStream()
+            StreamClientVersServeur.Write(DataOut, 0, DataOut.Length)
+            StreamClientVersServeur.Flush()
+        Else
+            'connexion perdue !!!
+            Demarrer_TCP()
+
+        End If
+    End Sub
+
+    Private Sub Client_Recevoir() 'code d'un lit requete
+
+        Dim DataRecevoir(0) As Byte
+        ' Nothing is read if no reply has arrived yet this tick.
+        If ClientSocket.Available > 0 Then
+            Dim NsClientversServeur As NetworkStream = ClientSocket.GetStream()
+            ' The reply length depends on the command last sent: 3 expects 2 bytes, 100 expects
+            ' 18, so Client_Envoyer must have run first.
+            Select Case DataOut(0)
+                Case 3
+                    ReDim DataRecevoir(1)
+                Case 100
+                    ReDim DataRecevoir(17)
+            End Select
+
+            NsClientversServeur.Read(DataRecevoir, 0, DataRecevoir.Length)
+
+            ' A valid 18-byte frame starts with 255 and ends with 254; anything else is logged and
+            ' the connection is restarted.
+            If DataRecevoir(0) = 255 And DataRecevoir(17) = 254 Then
+                ListBox1.Items.Add("Reception OK")
+
+
+
+                ' Each temperature is two bytes: the whole part offset by 20, then hundredths. For
+                ' example, bytes 42 and 35 give 22 + 0.35 = 22.35 °C, and a first byte of 0 means
+                ' -20.
+                TempEau = (DataRecevoir(1) - 20) + (DataRecevoir(2) / 100)
+                TempEauRetour = (DataRecevoir(3) - 20) + (DataRecevoir(4) / 100)
+                TempMaison = (DataRecevoir(5) - 20) + (DataRecevoir(6) / 100)
+                TempExt = (DataRecevoir(7) - 20) + (DataRecevoir(8) / 100)
+                ' Wood-burning times are raw byte values, with no offset or scaling.
+                DureeBoisBrut = DataRecevoir(9)
+                DureeBois = DataRecevoir(10)
+                Integrale = (DataRecevoir(11) - 20) + (DataRecevoir(12) / 100)
+                ConsEau = (DataRecevoir(13) - 20) + (DataRecevoir(14) / 100)
+                ConsMaison = (DataRecevoir(15) - 20) + (DataRecevoir(16) / 100)
+
+
+                lb_time.Text = CStr(Now)
+                lb_eau.Text = "Eau Sortie " & CStr(TempEau) & "°C"
+                lb_retour.Text = "Eau Retour " & CStr(TempEauRetour) & "°C"
+                lb_maison.Text = "Salon " & CStr(TempMaison) & "°C"
+                lb_consMaison.Text = "Cons Salon " & CStr(ConsMaison) & "°C"
+                lb_ConsEau.Text = "Cons Eau " & CStr(ConsEau) & "°C"
+                lb_Integrale.Text = "Integrale " & CStr(Integrale)
+                lb_Bois.Text = "Bois (" & CStr(DureeBoisBrut) & ") " & CStr(DureeBois)
+
+            Else
+                ListBox1.Items.Add("Redemarrage")
+                ListBox1.Items.Add("0  = " & CStr(DataRecevoir(0)))
+                ListBox1.Items.Add("17 = " & CStr(DataRecevoir(17)))
+
+                ListBox1.Items.Add("Redemarrage")
+                Demarrer_TCP()
+            End If
+
+
+        End If
+
+    End Sub
+
+#End Region
+
+    Private Sub Form_Client_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+
+        Timer1.Interval = 2000
+        Timer1.Start()
+        Demarrer_TCP()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        ' Send comes before receive, so the reply is matched to the command just sent.
+        Client_Envoyer()
+        Thread.Sleep(0)
+        Client_Recevoir()
+
+    End Sub
+
+
+    Private Sub lb_eau_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lb_eau.Click
+
+    End Sub
+End Class
