@@ -1,0 +1,68 @@
+' Form_Client as the program joins it, against a listener of the test's own on 127.0.0.1.
+Public Class Form_ClientTests
+    Implements IDisposable
+
+    Private ReadOnly Ecoute As New TcpListener(IPAddress.Loopback, 0)
+    Private ReadOnly Client As New Form_Client()
+
+    Public Sub New()
+        Ecoute.Start()
+        Client.IPserveur.Text = "127.0.0.1"
+        Client.PortNb.Text = CStr(CType(Ecoute.LocalEndpoint, IPEndPoint).Port)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Client.Dispose()
+        Ecoute.Stop()
+    End Sub
+
+    ' Shows the form, which connects and starts Timer1; a hand job stops the timer.
+    Private Sub Montrer(ByVal intervalle As Integer)
+        Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        Client.Show()
+        Client.Timer1.Interval = intervalle
+        If intervalle = 0 Then Client.Timer1.Stop()
+    End Sub
+
+    ' Runs the form's message loop until the condition holds.
+    Private Sub Pomper(ByVal condition As Func(Of Boolean))
+        Dim fin As Date = Now.AddSeconds(10)
+        Do Until condition()
+            Assert.True(Now < fin, "time out")
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Function Accepter() As TcpClient
+        Dim connexion = Ecoute.AcceptTcpClientAsync()
+        Pomper(Function() connexion.IsCompleted)
+        Return connexion.Result
+    End Function
+
+    ' The next byte the client sends, or -1 when it closes the connection.
+    Private Function Lire(ByVal connexion As TcpClient) As Integer
+        Dim octet(0) As Byte
+        Dim lu = connexion.GetStream().ReadAsync(octet, 0, 1)
+        Pomper(Function() lu.IsCompleted)
+        Return If(lu.Result = 0, -1, octet(0))
+    End Function
+
+    Private Shared ReadOnly Trame() As Byte = {255, 42, 35, 38, 50, 14, 70, 23, 40, 12, 7, 21, 50, 80, 0, 40, 0, 254}
+
+    <Fact>
+    Public Sub Poll_DecodesTheFrameIntoTheLabels()
+        Montrer(200)
+        Dim connexion = Accepter()
+        Assert.Equal(100, Lire(connexion))
+        connexion.GetStream().Write(Trame, 0, 18)
+        Pomper(Function() Client.ListBox1.Items.Contains("Reception OK"))
+        Assert.Equal("Eau Sortie 22.35°C", Client.lb_eau.Text)
+        Assert.Equal("Eau Retour 18.5°C", Client.lb_retour.Text)
+        Assert.Equal("Salon -5.3°C", Client.lb_maison.Text)
+        Assert.Equal("Cons Salon 20°C", Client.lb_consMaison.Text)
+        Assert.Equal("Cons Eau 60°C", Client.lb_ConsEau.Text)
+        Assert.Equal("Integrale 1.5", Client.lb_Integrale.Text)
+        Assert.Equal("Bois (12) 7", Client.lb_Bois.Text)
+    End Sub
+End Class
