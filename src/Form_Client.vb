@@ -107,9 +107,9 @@ Public Class Form_Client
 
             NsClientversServeur.Read(DataRecevoir, 0, DataRecevoir.Length)
 
-            ' A valid 18-byte frame starts with 255 and ends with 254; anything else is logged and
-            ' the connection is restarted.
-            If DataRecevoir(0) = 255 And DataRecevoir(17) = 254 Then
+            ' A valid 18-byte frame starts with 255 and ends with 254; anything else, the two-byte
+            ' reply to 3 among them, is logged and the connection is restarted.
+            If DataRecevoir.Length = 18 AndAlso DataRecevoir(0) = 255 AndAlso DataRecevoir(17) = 254 Then
                 ListBox1.Items.Add("Reception OK")
 
 
@@ -141,7 +141,7 @@ Public Class Form_Client
             Else
                 ListBox1.Items.Add("Redemarrage")
                 ListBox1.Items.Add("0  = " & CStr(DataRecevoir(0)))
-                ListBox1.Items.Add("17 = " & CStr(DataRecevoir(17)))
+                ListBox1.Items.Add(UBound(DataRecevoir) & " = " & CStr(DataRecevoir(UBound(DataRecevoir))))
 
                 ListBox1.Items.Add("Redemarrage")
                 Demarrer_TCP()

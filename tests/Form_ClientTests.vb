@@ -65,4 +65,20 @@ Public Class Form_ClientTests
         Assert.Equal("Integrale 1.5", Client.lb_Integrale.Text)
         Assert.Equal("Bois (12) 7", Client.lb_Bois.Text)
     End Sub
+
+    ' A reply that is not a valid 18-byte frame is logged and the client connects again.
+    <Theory>
+    <InlineData("3", 2)>
+    <InlineData("100", 18)>
+    Public Sub BadReply_IsLoggedAndTheClientReconnects(ByVal commande As String, ByVal longueur As Integer)
+        Client.cps_TexteClinet.Text = commande
+        Montrer(200)
+        Dim connexion = Accepter()
+        Assert.Equal(CInt(commande), Lire(connexion))
+        Dim reponse(longueur - 1) As Byte
+        reponse(0) = 255
+        connexion.GetStream().Write(reponse, 0, longueur)
+        Pomper(Function() Client.ListBox1.Items.Contains("Redemarrage"))
+        Assert.Equal(CInt(commande), Lire(Accepter()))
+    End Sub
 End Class
