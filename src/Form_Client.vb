@@ -78,11 +78,15 @@ Public Class Form_Client
         ' The command must be a number from 0 to 255, or CByte throws.
         DataOut(0) = CByte(cps_TexteClinet.Text)
 
-        ' If the link is down, nothing is sent this tick; a reconnect is tried instead.
+        ' If the link is down, or is found lost by the send, a reconnect is tried instead.
         If ClientSocket.Connected Then
-            StreamClientVersServeur = ClientSocket.GetStream()
-            StreamClientVersServeur.Write(DataOut, 0, DataOut.Length)
-            StreamClientVersServeur.Flush()
+            Try
+                StreamClientVersServeur = ClientSocket.GetStream()
+                StreamClientVersServeur.Write(DataOut, 0, DataOut.Length)
+                StreamClientVersServeur.Flush()
+            Catch ex As IO.IOException
+                Demarrer_TCP()
+            End Try
         Else
             'connexion perdue !!!
             Demarrer_TCP()

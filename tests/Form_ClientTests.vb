@@ -81,4 +81,16 @@ Public Class Form_ClientTests
         Pomper(Function() Client.ListBox1.Items.Contains("Redemarrage"))
         Assert.Equal(CInt(commande), Lire(Accepter()))
     End Sub
+
+    ' The server closes the link after a first reply: the ticks go on and the client connects again.
+    <Fact>
+    Public Sub LostLink_LeadsToAReconnect()
+        Montrer(200)
+        Dim connexion = Accepter()
+        Assert.Equal(100, Lire(connexion))
+        connexion.GetStream().Write(Trame, 0, 18)
+        Pomper(Function() Client.ListBox1.Items.Contains("Reception OK"))
+        connexion.Close()
+        Assert.Equal(100, Lire(Accepter()))
+    End Sub
 End Class
