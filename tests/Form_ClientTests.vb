@@ -16,12 +16,11 @@ Public Class Form_ClientTests
         Ecoute.Stop()
     End Sub
 
-    ' Shows the form, which connects and starts Timer1; a hand job stops the timer.
-    Private Sub Montrer(ByVal intervalle As Integer)
+    ' Shows the form, which connects and starts Timer1; a hand job (no interval) stops the timer.
+    Private Sub Montrer(Optional ByVal intervalle As Integer = 0)
         Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
         Client.Show()
-        Client.Timer1.Interval = intervalle
-        If intervalle = 0 Then Client.Timer1.Stop()
+        If intervalle > 0 Then Client.Timer1.Interval = intervalle Else Client.Timer1.Stop()
     End Sub
 
     ' Runs the form's message loop until the condition holds.
@@ -92,5 +91,44 @@ Public Class Form_ClientTests
         Pomper(Function() Client.ListBox1.Items.Contains("Reception OK"))
         connexion.Close()
         Assert.Equal(100, Lire(Accepter()))
+    End Sub
+
+    ' "demarrer client" with no address is caught and leaves the client unconnected; corrected, it connects.
+    <Fact>
+    Public Sub Demarrer_ConnectsToTheTypedAddress()
+        Client.IPserveur.Text = ""
+        Montrer()
+        Client.JoinBtn.PerformClick()
+        Assert.False(Ecoute.Pending())
+        Client.IPserveur.Text = "127.0.0.1"
+        Client.JoinBtn.PerformClick()
+        Accepter()
+    End Sub
+
+    <Fact>
+    Public Sub Arreter_ClosesTheConnection()
+        Montrer()
+        Dim connexion = Accepter()
+        Client.Button3.PerformClick()
+        Assert.Equal(-1, Lire(connexion))
+    End Sub
+
+    ' "envoi" sends the typed byte; "reception" decodes the reply to 100 into the labels.
+    <Fact>
+    Public Sub EnvoiAndReception_SendTheTypedCommandAndDecodeTheReply()
+        Montrer()
+        Dim connexion = Accepter()
+        Client.cps_TexteClinet.Text = "7"
+        Client.Button4.PerformClick()
+        Assert.Equal(7, Lire(connexion))
+        Client.cps_TexteClinet.Text = "100"
+        Client.Button4.PerformClick()
+        Assert.Equal(100, Lire(connexion))
+        connexion.GetStream().Write(Trame, 0, 18)
+        Pomper(Function()
+                   Client.Button6.PerformClick()
+                   Return Client.ListBox1.Items.Contains("Reception OK")
+               End Function)
+        Assert.Equal("Eau Sortie 22.35°C", Client.lb_eau.Text)
     End Sub
 End Class
