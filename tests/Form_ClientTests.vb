@@ -49,13 +49,19 @@ Public Class Form_ClientTests
 
     Private Shared ReadOnly Trame() As Byte = {255, 42, 35, 38, 50, 14, 70, 23, 40, 12, 7, 21, 50, 80, 0, 40, 0, 254}
 
-    <Fact>
-    Public Sub Poll_DecodesTheFrameIntoTheLabels()
+    ' Shows the form with a fast Timer1, answers its first 100 with Trame and waits for "Reception OK".
+    Private Function Sonder() As TcpClient
         Montrer(200)
         Dim connexion = Accepter()
         Assert.Equal(100, Lire(connexion))
         connexion.GetStream().Write(Trame, 0, 18)
         Pomper(Function() Client.ListBox1.Items.Contains("Reception OK"))
+        Return connexion
+    End Function
+
+    <Fact>
+    Public Sub Poll_DecodesTheFrameIntoTheLabels()
+        Sonder()
         Assert.Equal("Eau Sortie 22.35°C", Client.lb_eau.Text)
         Assert.Equal("Eau Retour 18.5°C", Client.lb_retour.Text)
         Assert.Equal("Salon -5.3°C", Client.lb_maison.Text)
@@ -84,12 +90,7 @@ Public Class Form_ClientTests
     ' The server closes the link after a first reply: the ticks go on and the client connects again.
     <Fact>
     Public Sub LostLink_LeadsToAReconnect()
-        Montrer(200)
-        Dim connexion = Accepter()
-        Assert.Equal(100, Lire(connexion))
-        connexion.GetStream().Write(Trame, 0, 18)
-        Pomper(Function() Client.ListBox1.Items.Contains("Reception OK"))
-        connexion.Close()
+        Sonder().Close()
         Assert.Equal(100, Lire(Accepter()))
     End Sub
 
