@@ -28,9 +28,8 @@ Module Chaudiere
                 Dim commande As Integer = flux.ReadByte()
                 Do While commande >= 0
                     Console.WriteLine("commande " & commande)
-                    Dim trame() As Byte = Trame100()
-                    If commande = 100 Then flux.Write(trame, 0, 18)
-                    If commande = 3 Then flux.Write(trame, 1, 2)
+                    If commande = 100 Then flux.Write(Trame100(), 0, 18)
+                    If commande = 3 Then flux.Write(Trame100(), 1, 2)
                     commande = flux.ReadByte()
                 Loop
             Catch ex As IO.IOException
