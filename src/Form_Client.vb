@@ -109,7 +109,11 @@ Public Class Form_Client
                     ReDim DataRecevoir(17)
             End Select
 
-            NsClientversServeur.Read(DataRecevoir, 0, DataRecevoir.Length)
+            ' A reply split across segments is read to its end, waiting up to 0.5 s for each further part.
+            Dim Lus As Integer = NsClientversServeur.Read(DataRecevoir, 0, DataRecevoir.Length)
+            Do While Lus < DataRecevoir.Length AndAlso ClientSocket.Client.Poll(500000, SelectMode.SelectRead) AndAlso ClientSocket.Available > 0
+                Lus += NsClientversServeur.Read(DataRecevoir, Lus, DataRecevoir.Length - Lus)
+            Loop
 
             ' A valid 18-byte frame starts with 255 and ends with 254; anything else, the two-byte
             ' reply to 3 among them, is logged and the connection is restarted.

@@ -114,7 +114,8 @@ Public Class Form_ClientTests
         Assert.Equal(-1, Lire(connexion))
     End Sub
 
-    ' "envoi" sends the typed byte; "reception" decodes the reply to 100 into the labels.
+    ' "envoi" sends the typed byte; "reception" decodes the reply to 100, which comes in two parts
+    ' 0.3 s apart, into the labels.
     <Fact>
     Public Sub EnvoiAndReception_SendTheTypedCommandAndDecodeTheReply()
         Montrer()
@@ -125,11 +126,13 @@ Public Class Form_ClientTests
         Client.cps_TexteClinet.Text = "100"
         Client.Button4.PerformClick()
         Assert.Equal(100, Lire(connexion))
-        connexion.GetStream().Write(Trame, 0, 18)
+        connexion.GetStream().Write(Trame, 0, 9)
+        Task.Delay(300).ContinueWith(Sub() connexion.GetStream().Write(Trame, 9, 9))
         Pomper(Function()
                    Client.Button6.PerformClick()
-                   Return Client.ListBox1.Items.Contains("Reception OK")
+                   Return Client.ListBox1.Items.Count > 0
                End Function)
+        Assert.Equal("Reception OK", Client.ListBox1.Items(0))
         Assert.Equal("Eau Sortie 22.35°C", Client.lb_eau.Text)
     End Sub
 End Class
