@@ -29,6 +29,8 @@ Public Class Form_Client
 #Region "EVENT"
     Private Sub DemarrerClient(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JoinBtn.Click
 
+        ' The polling that "arreter client" stopped starts again.
+        Timer1.Start()
         Demarrer_TCP()
 
     End Sub
@@ -68,6 +70,8 @@ Public Class Form_Client
 
     Private Sub Arreter_TCP()
 
+        ' The polling stops too, or the next tick would connect again.
+        Timer1.Stop()
         ClientSocket.Close()
 
     End Sub

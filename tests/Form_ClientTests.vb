@@ -106,12 +106,19 @@ Public Class Form_ClientTests
         Accepter()
     End Sub
 
+    ' "arreter client" closes the connection and stops the polling until "demarrer client".
     <Fact>
     Public Sub Arreter_ClosesTheConnection()
-        Montrer()
+        Montrer(600)
         Dim connexion = Accepter()
+        Assert.Equal(100, Lire(connexion))
         Client.Button3.PerformClick()
         Assert.Equal(-1, Lire(connexion))
+        Dim fin As Date = Now.AddSeconds(1.5)
+        Pomper(Function() Now > fin)
+        Assert.False(Ecoute.Pending())
+        Client.JoinBtn.PerformClick()
+        Assert.Equal(100, Lire(Accepter()))
     End Sub
 
     ' "envoi" sends the typed byte; "reception" decodes the reply to 100, which comes in two parts
