@@ -79,8 +79,12 @@ Public Class Form_Client
     Private Sub Client_Envoyer() 'code d'une ecriture par envoi
 
         ReDim DataOut(0)
-        ' The command must be a number from 0 to 255, or CByte throws.
-        DataOut(0) = CByte(cps_TexteClinet.Text)
+        ' A command that is not a number from 0 to 255 is not sent.
+        Try
+            DataOut(0) = CByte(cps_TexteClinet.Text)
+        Catch ex As Exception
+            Exit Sub
+        End Try
 
         ' If the link is down, or is found lost by the send, a reconnect is tried instead.
         If ClientSocket.Connected Then

@@ -121,12 +121,14 @@ Public Class Form_ClientTests
         Assert.Equal(100, Lire(Accepter()))
     End Sub
 
-    ' "envoi" sends the typed byte; "reception" decodes the reply to 100, which comes in two parts
-    ' 0.3 s apart, into the labels.
+    ' "envoi" sends the typed byte, and nothing for text that is not one; "reception" decodes the
+    ' reply to 100, which comes in two parts 0.3 s apart, into the labels.
     <Fact>
     Public Sub EnvoiAndReception_SendTheTypedCommandAndDecodeTheReply()
         Montrer()
         Dim connexion = Accepter()
+        Client.cps_TexteClinet.Text = "abc"
+        Client.Button4.PerformClick()
         Client.cps_TexteClinet.Text = "7"
         Client.Button4.PerformClick()
         Assert.Equal(7, Lire(connexion))
