@@ -180,9 +180,10 @@ Public Class Form_Client
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' Send comes before receive, so the reply is matched to the command just sent.
+        ' Send comes before receive, which waits up to 0.5 s for the reply, so the reply is matched
+        ' to the command just sent.
         Client_Envoyer()
-        Thread.Sleep(0)
+        ClientSocket.Client.Poll(500000, SelectMode.SelectRead)
         Client_Recevoir()
 
     End Sub

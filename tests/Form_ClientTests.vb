@@ -51,7 +51,7 @@ Public Class Form_ClientTests
 
     ' Shows the form with a fast Timer1, answers its first 100 with Trame and waits for "Reception OK".
     Private Function Sonder() As TcpClient
-        Montrer(200)
+        Montrer(600)
         Dim connexion = Accepter()
         Assert.Equal(100, Lire(connexion))
         connexion.GetStream().Write(Trame, 0, 18)
@@ -77,7 +77,7 @@ Public Class Form_ClientTests
     <InlineData("100", 18)>
     Public Sub BadReply_IsLoggedAndTheClientReconnects(ByVal commande As String, ByVal longueur As Integer)
         Client.cps_TexteClinet.Text = commande
-        Montrer(200)
+        Montrer(600)
         Dim connexion = Accepter()
         Assert.Equal(CInt(commande), Lire(connexion))
         Dim reponse(longueur - 1) As Byte
