@@ -58,6 +58,8 @@ Public Class Form_Client
 #Region "Function"
     Private Sub Demarrer_TCP()
 
+        ' The previous connection, if any, is closed before a new one is made.
+        If ClientSocket IsNot Nothing Then ClientSocket.Close()
         ClientSocket = New TcpClient()
         ' A failed connect is silent; Connected stays False, so the next send retries.
         Try
