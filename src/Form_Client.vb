@@ -75,6 +75,9 @@ Public Class Form_Client
         ' The polling stops too, or the next tick would connect again.
         Timer1.Stop()
         ClientSocket.Close()
+        ' An unconnected client is left, as after a failed connect, so "envoi" and "reception" don't
+        ' use a closed one.
+        ClientSocket = New TcpClient()
 
     End Sub
 

@@ -106,7 +106,8 @@ Public Class Form_ClientTests
         Accepter()
     End Sub
 
-    ' "arreter client" closes the connection and stops the polling until "demarrer client".
+    ' "arreter client" closes the connection and stops the polling until "demarrer client";
+    ' "reception" meanwhile finds nothing to read.
     <Fact>
     Public Sub Arreter_ClosesTheConnection()
         Montrer(600)
@@ -117,6 +118,7 @@ Public Class Form_ClientTests
         Dim fin As Date = Now.AddSeconds(1.5)
         Pomper(Function() Now > fin)
         Assert.False(Ecoute.Pending())
+        Client.Button6.PerformClick()
         Client.JoinBtn.PerformClick()
         Assert.Equal(100, Lire(Accepter()))
     End Sub
