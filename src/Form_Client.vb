@@ -1,9 +1,6 @@
 ' code communication TCP
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Threading
-Imports System.Net.Dns
-Imports System.Net.NetworkInformation
 
 
 Public Class Form_Client
