@@ -148,18 +148,18 @@ Public Class Form_Client
 
 
                 lb_time.Text = CStr(Now)
-                lb_eau.Text = "Eau Sortie " & CStr(TempEau) & "°C"
-                lb_retour.Text = "Eau Retour " & CStr(TempEauRetour) & "°C"
-                lb_maison.Text = "Salon " & CStr(TempMaison) & "°C"
-                lb_consMaison.Text = "Cons Salon " & CStr(ConsMaison) & "°C"
-                lb_ConsEau.Text = "Cons Eau " & CStr(ConsEau) & "°C"
-                lb_Integrale.Text = "Integrale " & CStr(Integrale)
-                lb_Bois.Text = "Bois (" & CStr(DureeBoisBrut) & ") " & CStr(DureeBois)
+                lb_eau.Text = "Eau Sortie " & TempEau & "°C"
+                lb_retour.Text = "Eau Retour " & TempEauRetour & "°C"
+                lb_maison.Text = "Salon " & TempMaison & "°C"
+                lb_consMaison.Text = "Cons Salon " & ConsMaison & "°C"
+                lb_ConsEau.Text = "Cons Eau " & ConsEau & "°C"
+                lb_Integrale.Text = "Integrale " & Integrale
+                lb_Bois.Text = "Bois (" & DureeBoisBrut & ") " & DureeBois
 
             Else
                 ListBox1.Items.Add("Redemarrage")
-                ListBox1.Items.Add("0  = " & CStr(DataRecevoir(0)))
-                ListBox1.Items.Add(UBound(DataRecevoir) & " = " & CStr(DataRecevoir(UBound(DataRecevoir))))
+                ListBox1.Items.Add("0  = " & DataRecevoir(0))
+                ListBox1.Items.Add(UBound(DataRecevoir) & " = " & DataRecevoir(UBound(DataRecevoir)))
 
                 ListBox1.Items.Add("Redemarrage")
                 Demarrer_TCP()
