@@ -60,7 +60,7 @@ Public Class Form_Client
         ClientSocket = New TcpClient()
         ' A failed connect is silent; Connected stays False, so the next send retries.
         Try
-            ClientSocket.Connect(System.Net.IPAddress.Parse(IPserveur.Text), CInt(PortNb.Text))
+            ClientSocket.Connect(IPAddress.Parse(IPserveur.Text), CInt(PortNb.Text))
         Catch ex As Exception
 
         End Try
