@@ -182,8 +182,8 @@ Public Class Form_Client
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' Send comes before receive, which waits up to 0.5 s for the reply, so the reply is matched
-        ' to the command just sent.
+        ' After the send, the reply is waited for up to 0.5 s before it is read, so the reply read is
+        ' the one to the command just sent.
         Client_Envoyer()
         ClientSocket.Client.Poll(500000, SelectMode.SelectRead)
         Client_Recevoir()
